@@ -40,26 +40,15 @@ Public Class Form1Tests
     End Using
   End Function
 
-  ' Pumps the form's messages until read gives another value than before, or two seconds pass.
-  Private Shared Function NextValue(read As Func(Of String), Optional before As String = Nothing) As String
-    before = If(before, read())
-    Dim deadline = Date.Now.AddSeconds(2)
+  ' Pumps the form's messages until read gives another value than before, or the time runs out.
+  Private Shared Function NextValue(read As Func(Of String), before As String, Optional milliseconds As Integer = 2000) As String
+    Dim deadline = Date.Now.AddMilliseconds(milliseconds)
     Do
       Application.DoEvents()
       Threading.Thread.Sleep(5)
     Loop Until read() <> before OrElse Date.Now > deadline
     Return read()
   End Function
-
-  Private Shared Sub Hold(read As Func(Of String))
-    Dim before = read()
-    Dim deadline = Date.Now.AddMilliseconds(400)
-    Do While Date.Now < deadline
-      Application.DoEvents()
-      Threading.Thread.Sleep(5)
-    Loop
-    Assert.Equal(before, read())
-  End Sub
 
   <Fact>
   Public Sub OpensWithTheDesignersLightsAndText()
@@ -73,19 +62,21 @@ Public Class Form1Tests
   Public Sub ClickChasesTheLightsOneStepAtATimeAndDoubleClickHoldsThem(direction As MarqueeSpinDirection, afterOneStep As String)
     border.SpinDirection = direction
     Raise(border, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 50, 50, 0))
-    Assert.Equal(afterOneStep, NextValue(AddressOf TopLights))
+    Assert.Equal(afterOneStep, NextValue(AddressOf TopLights, "LDDLDD"))
     Raise(border, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 50, 50, 0))
     Raise(border, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 50, 50, 0))
-    Hold(AddressOf TopLights)
+    Dim held = TopLights()
+    Assert.Equal(held, NextValue(AddressOf TopLights, held, 400))
   End Sub
 
   <Fact>
   Public Sub ClickFlashesTheTextAndDoubleClickStopsIt()
     Raise(text, "OnClick", EventArgs.Empty)
-    Assert.Equal("yellow", NextValue(AddressOf TextColours))
+    Assert.Equal("yellow", NextValue(AddressOf TextColours, "red"))
     Assert.Equal("red", NextValue(AddressOf TextColours, "yellow"))
     Raise(text, "OnClick", EventArgs.Empty)
     Raise(text, "OnDoubleClick", EventArgs.Empty)
-    Hold(AddressOf TextColours)
+    Dim held = TextColours()
+    Assert.Equal(held, NextValue(AddressOf TextColours, held, 400))
   End Sub
 End Class
